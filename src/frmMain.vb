@@ -1,0 +1,3 @@
+Public Class frmMain
+
+End Class
