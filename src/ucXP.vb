@@ -27,9 +27,9 @@ Public Class ucXP
                 Dim SR As System.IO.StreamReader
                 SR = System.IO.File.OpenText(FileName)
 
-                ' Only CR splits lines; the LF left on each piece is removed by the Trim calls
-                ' below.
-                Dim ary() = SR.ReadToEnd.Trim.Split(Chr(13))
+                ' LF splits lines, so CR LF and LF files both load; the CR left on each piece is
+                ' removed by the Trim calls below.
+                Dim ary() = SR.ReadToEnd.Trim.Split(Chr(10))
                 Dim i As Integer
 
                 ' i is also advanced inside the support block, so lines taken as LineN= entries
@@ -126,9 +126,9 @@ Public Class ucXP
 
         tbSupport.Text = tbSupport.Text.Trim
 
-        ' The text box ends lines with CR LF, so each piece after the first starts with an LF that
-        ' the Trim below removes. An empty box still writes "Line1=".
-        Dim ary() As String = tbSupport.Text.Split(Chr(13))
+        ' LF splits lines, so a box that ends lines with CR LF or with LF alone both work; the CR
+        ' left on a piece is removed by the Trim below. An empty box still writes "Line1=".
+        Dim ary() As String = tbSupport.Text.Split(Chr(10))
 
         ' CreateText replaces the whole file, so only the keys written below remain. There is no
         ' Try here, so a write failure leaves this handler.
