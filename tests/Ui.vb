@@ -1,3 +1,6 @@
+' Windows Forms under Mono takes one window at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' Drives the main window as a user would: controls are found by name, and the dialogs that a
 ' click opens are answered by a timer, since they are forms in Application.OpenForms.
 Friend Module Ui

@@ -1,0 +1,113 @@
+' The Windows XP tab: each test runs in a fresh working folder, where the panel's files are
+' \OEMINFO.INI and \OEMLOGO.BMP.
+Public Class XpTests
+
+    Public Sub New()
+        NewWorkFolder()
+    End Sub
+
+    <Fact>
+    Sub LoadReadsIniWithCrLfAndShowsLogo()
+        File.WriteAllText("\OEMINFO.INI", "[General]" & vbCrLf & "Manufacturer=Acme" & vbCrLf & "Model=A1" & vbCrLf &
+            "[Support Information]" & vbCrLf & "Line1=call us" & vbCrLf & "Line2=any time" & vbCrLf & "Line3=acme.example" & vbCrLf)
+        SavePng("\OEMLOGO.BMP", 172, 114)
+        Using f = ShowMain()
+            Assert.Equal("Acme", C(Of TextBox)(f, "tbManufacturer").Text)
+            Assert.Equal("A1", C(Of TextBox)(f, "tbModel").Text)
+            Assert.Equal({"call us", "any time", "acme.example"}, C(Of TextBox)(f, "tbSupport").Lines)
+            Assert.Equal("\OEMLOGO.BMP", C(Of PictureBox)(f, "pbLogo").ImageLocation)
+            Assert.True(C(Of Button)(f, "btnRLogo").Enabled)
+            Assert.False(C(Of Label)(f, "lblSize").Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub LoadWithoutFilesLeavesBoxesEmpty()
+        Using f = ShowMain()
+            Assert.Equal("", C(Of TextBox)(f, "tbManufacturer").Text & C(Of TextBox)(f, "tbSupport").Text)
+            Assert.True(C(Of Label)(f, "lblSize").Visible)
+            Assert.False(C(Of Button)(f, "btnRLogo").Enabled)
+            Assert.False(C(Of Button)(f, "btnClean").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub SaveWritesIniThatLoadsBack()
+        Dim answer As DialogAnswer
+        Using f = ShowMain()
+            C(Of TextBox)(f, "tbManufacturer").Text = " Acme "
+            C(Of TextBox)(f, "tbModel").Text = "A1"
+            C(Of TextBox)(f, "tbSupport").Text = "call us" & vbLf & " any time" & vbLf & "acme.example"
+            answer = New DialogAnswer
+            C(Of Button)(f, "btnSaveOEM").PerformClick()
+        End Using
+        Assert.Equal("The settings have been saved.", answer.Said)
+        Assert.Equal({"[General]", "Manufacturer=Acme", "Model=A1", "[Support Information]",
+                      "Line1=call us", "Line2=any time", "Line3=acme.example"}, File.ReadAllLines("\OEMINFO.INI"))
+        Using f = ShowMain()
+            Assert.Equal("Acme", C(Of TextBox)(f, "tbManufacturer").Text)
+            Assert.Equal("A1", C(Of TextBox)(f, "tbModel").Text)
+            Assert.Equal({"call us", "any time", "acme.example"}, C(Of TextBox)(f, "tbSupport").Lines)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub LoadLogoWrites172By114Bitmap()
+        SavePng("logo.png", 300, 200)
+        File.WriteAllText("\OEMINFO.INI", "Manufacturer=Acme")
+        Using f = ShowMain()
+            Dim answer As New DialogAnswer(Path.GetFullPath("logo.png"))
+            C(Of Button)(f, "btnLogo").PerformClick()
+            Assert.NotNull(C(Of PictureBox)(f, "pbLogo").Image)
+            Assert.True(C(Of Button)(f, "btnRLogo").Enabled)
+            Assert.False(C(Of Label)(f, "lblSize").Visible)
+        End Using
+        Using b As New Bitmap("\OEMLOGO.BMP")
+            Assert.Equal(New Size(172, 114), b.Size)
+            Assert.Equal(Imaging.ImageFormat.Bmp, b.RawFormat)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub RemoveLogoDeletesFile()
+        SavePng("\OEMLOGO.BMP", 172, 114)
+        File.WriteAllText("\OEMINFO.INI", "Manufacturer=Acme")
+        Using f = ShowMain()
+            C(Of Button)(f, "btnRLogo").PerformClick()
+            Assert.Null(C(Of PictureBox)(f, "pbLogo").Image)
+            Assert.True(C(Of Label)(f, "lblSize").Visible)
+            Assert.False(C(Of Button)(f, "btnRLogo").Enabled)
+        End Using
+        Assert.False(File.Exists("\OEMLOGO.BMP"))
+    End Sub
+
+    <Fact>
+    Sub CleanEmptiesBoxesWithoutWriting()
+        Dim ini = "Manufacturer=Acme" & vbCrLf & "Model=A1" & vbCrLf & "Line1=call us"
+        File.WriteAllText("\OEMINFO.INI", ini)
+        Using f = ShowMain()
+            C(Of Button)(f, "btnClean").PerformClick()
+            Assert.Equal("", C(Of TextBox)(f, "tbManufacturer").Text & C(Of TextBox)(f, "tbModel").Text & C(Of TextBox)(f, "tbSupport").Text)
+            Assert.False(C(Of Button)(f, "btnClean").Enabled)
+            Assert.True(C(Of Button)(f, "btnSaveOEM").Enabled)
+        End Using
+        Assert.Equal(ini, File.ReadAllText("\OEMINFO.INI"))
+    End Sub
+
+    ' An emptied manufacturer is the harmless mistake the panel checks for: the other boxes and
+    ' the logo wait until one is typed again.
+    <Fact>
+    Sub EmptyManufacturerDisablesTheRest()
+        Using f = ShowMain()
+            Dim manufacturer = C(Of TextBox)(f, "tbManufacturer")
+            manufacturer.Text = "Acme"
+            Assert.True(C(Of Button)(f, "btnSaveOEM").Enabled)
+            Assert.True(C(Of Button)(f, "btnClean").Enabled)
+            Assert.True(C(Of TextBox)(f, "tbModel").Enabled And C(Of TextBox)(f, "tbSupport").Enabled And C(Of GroupBox)(f, "gbLOGO").Enabled)
+            manufacturer.Text = " "
+            Assert.False(C(Of Button)(f, "btnClean").Enabled)
+            Assert.False(C(Of TextBox)(f, "tbModel").Enabled Or C(Of TextBox)(f, "tbSupport").Enabled Or C(Of GroupBox)(f, "gbLOGO").Enabled)
+        End Using
+    End Sub
+
+End Class
