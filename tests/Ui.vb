@@ -16,11 +16,13 @@ Friend Module Ui
         Return CType(f.Controls.Find(name, True)(0), T)
     End Function
 
-    ' Shows the Vista tab, which loads its panel.
-    Sub SelectVista(ByVal f As frmMain)
-        C(Of TabControl)(f, "tcMain").SelectedIndex = 1
+    ' Selects the tab at index i, which loads its panel, and returns the panel.
+    Function Tab(ByVal f As frmMain, ByVal i As Integer) As Control
+        Dim tabs = C(Of TabControl)(f, "tcMain")
+        tabs.SelectedIndex = i
         Application.DoEvents()
-    End Sub
+        Return tabs.TabPages(i).Controls(0)
+    End Function
 
     Class DialogAnswer
         Public Said As String

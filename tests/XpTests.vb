@@ -12,22 +12,24 @@ Public Class XpTests
             "[Support Information]" & vbCrLf & "Line1=call us" & vbCrLf & "Line2=any time" & vbCrLf & "Line3=acme.example" & vbCrLf)
         SavePng("\OEMLOGO.BMP", 172, 114)
         Using f = ShowMain()
-            Assert.Equal("Acme", C(Of TextBox)(f, "tbManufacturer").Text)
-            Assert.Equal("A1", C(Of TextBox)(f, "tbModel").Text)
-            Assert.Equal({"call us", "any time", "acme.example"}, C(Of TextBox)(f, "tbSupport").Lines)
-            Assert.Equal("\OEMLOGO.BMP", C(Of PictureBox)(f, "pbLogo").ImageLocation)
-            Assert.True(C(Of Button)(f, "btnRLogo").Enabled)
-            Assert.False(C(Of Label)(f, "lblSize").Visible)
+            Dim p = Tab(f, 0)
+            Assert.Equal("Acme", C(Of TextBox)(p, "tbManufacturer").Text)
+            Assert.Equal("A1", C(Of TextBox)(p, "tbModel").Text)
+            Assert.Equal({"call us", "any time", "acme.example"}, C(Of TextBox)(p, "tbSupport").Lines)
+            Assert.Equal("\OEMLOGO.BMP", C(Of PictureBox)(p, "pbLogo").ImageLocation)
+            Assert.True(C(Of Button)(p, "btnRLogo").Enabled)
+            Assert.False(C(Of Label)(p, "lblSize").Visible)
         End Using
     End Sub
 
     <Fact>
     Sub LoadWithoutFilesLeavesBoxesEmpty()
         Using f = ShowMain()
-            Assert.Equal("", C(Of TextBox)(f, "tbManufacturer").Text & C(Of TextBox)(f, "tbSupport").Text)
-            Assert.True(C(Of Label)(f, "lblSize").Visible)
-            Assert.False(C(Of Button)(f, "btnRLogo").Enabled)
-            Assert.False(C(Of Button)(f, "btnClean").Enabled)
+            Dim p = Tab(f, 0)
+            Assert.Equal("", C(Of TextBox)(p, "tbManufacturer").Text & C(Of TextBox)(p, "tbSupport").Text)
+            Assert.True(C(Of Label)(p, "lblSize").Visible)
+            Assert.False(C(Of Button)(p, "btnRLogo").Enabled)
+            Assert.False(C(Of Button)(p, "btnClean").Enabled)
         End Using
     End Sub
 
@@ -35,19 +37,21 @@ Public Class XpTests
     Sub SaveWritesIniThatLoadsBack()
         Dim answer As DialogAnswer
         Using f = ShowMain()
-            C(Of TextBox)(f, "tbManufacturer").Text = " Acme "
-            C(Of TextBox)(f, "tbModel").Text = "A1"
-            C(Of TextBox)(f, "tbSupport").Text = "call us" & vbLf & " any time" & vbLf & "acme.example"
+            Dim p = Tab(f, 0)
+            C(Of TextBox)(p, "tbManufacturer").Text = " Acme "
+            C(Of TextBox)(p, "tbModel").Text = "A1"
+            C(Of TextBox)(p, "tbSupport").Text = "call us" & vbLf & " any time" & vbLf & "acme.example"
             answer = New DialogAnswer
-            C(Of Button)(f, "btnSaveOEM").PerformClick()
+            C(Of Button)(p, "btnSaveOEM").PerformClick()
         End Using
         Assert.Equal("The settings have been saved.", answer.Said)
         Assert.Equal({"[General]", "Manufacturer=Acme", "Model=A1", "[Support Information]",
                       "Line1=call us", "Line2=any time", "Line3=acme.example"}, File.ReadAllLines("\OEMINFO.INI"))
         Using f = ShowMain()
-            Assert.Equal("Acme", C(Of TextBox)(f, "tbManufacturer").Text)
-            Assert.Equal("A1", C(Of TextBox)(f, "tbModel").Text)
-            Assert.Equal({"call us", "any time", "acme.example"}, C(Of TextBox)(f, "tbSupport").Lines)
+            Dim p = Tab(f, 0)
+            Assert.Equal("Acme", C(Of TextBox)(p, "tbManufacturer").Text)
+            Assert.Equal("A1", C(Of TextBox)(p, "tbModel").Text)
+            Assert.Equal({"call us", "any time", "acme.example"}, C(Of TextBox)(p, "tbSupport").Lines)
         End Using
     End Sub
 
@@ -56,11 +60,12 @@ Public Class XpTests
         SavePng("logo.png", 300, 200)
         File.WriteAllText("\OEMINFO.INI", "Manufacturer=Acme")
         Using f = ShowMain()
+            Dim p = Tab(f, 0)
             Dim answer As New DialogAnswer(Path.GetFullPath("logo.png"))
-            C(Of Button)(f, "btnLogo").PerformClick()
-            Assert.NotNull(C(Of PictureBox)(f, "pbLogo").Image)
-            Assert.True(C(Of Button)(f, "btnRLogo").Enabled)
-            Assert.False(C(Of Label)(f, "lblSize").Visible)
+            C(Of Button)(p, "btnLogo").PerformClick()
+            Assert.NotNull(C(Of PictureBox)(p, "pbLogo").Image)
+            Assert.True(C(Of Button)(p, "btnRLogo").Enabled)
+            Assert.False(C(Of Label)(p, "lblSize").Visible)
         End Using
         Using b As New Bitmap("\OEMLOGO.BMP")
             Assert.Equal(New Size(172, 114), b.Size)
@@ -73,10 +78,11 @@ Public Class XpTests
         SavePng("\OEMLOGO.BMP", 172, 114)
         File.WriteAllText("\OEMINFO.INI", "Manufacturer=Acme")
         Using f = ShowMain()
-            C(Of Button)(f, "btnRLogo").PerformClick()
-            Assert.Null(C(Of PictureBox)(f, "pbLogo").Image)
-            Assert.True(C(Of Label)(f, "lblSize").Visible)
-            Assert.False(C(Of Button)(f, "btnRLogo").Enabled)
+            Dim p = Tab(f, 0)
+            C(Of Button)(p, "btnRLogo").PerformClick()
+            Assert.Null(C(Of PictureBox)(p, "pbLogo").Image)
+            Assert.True(C(Of Label)(p, "lblSize").Visible)
+            Assert.False(C(Of Button)(p, "btnRLogo").Enabled)
         End Using
         Assert.False(File.Exists("\OEMLOGO.BMP"))
     End Sub
@@ -86,10 +92,11 @@ Public Class XpTests
         Dim ini = "Manufacturer=Acme" & vbCrLf & "Model=A1" & vbCrLf & "Line1=call us"
         File.WriteAllText("\OEMINFO.INI", ini)
         Using f = ShowMain()
-            C(Of Button)(f, "btnClean").PerformClick()
-            Assert.Equal("", C(Of TextBox)(f, "tbManufacturer").Text & C(Of TextBox)(f, "tbModel").Text & C(Of TextBox)(f, "tbSupport").Text)
-            Assert.False(C(Of Button)(f, "btnClean").Enabled)
-            Assert.True(C(Of Button)(f, "btnSaveOEM").Enabled)
+            Dim p = Tab(f, 0)
+            C(Of Button)(p, "btnClean").PerformClick()
+            Assert.Equal("", C(Of TextBox)(p, "tbManufacturer").Text & C(Of TextBox)(p, "tbModel").Text & C(Of TextBox)(p, "tbSupport").Text)
+            Assert.False(C(Of Button)(p, "btnClean").Enabled)
+            Assert.True(C(Of Button)(p, "btnSaveOEM").Enabled)
         End Using
         Assert.Equal(ini, File.ReadAllText("\OEMINFO.INI"))
     End Sub
@@ -99,14 +106,15 @@ Public Class XpTests
     <Fact>
     Sub EmptyManufacturerDisablesTheRest()
         Using f = ShowMain()
-            Dim manufacturer = C(Of TextBox)(f, "tbManufacturer")
+            Dim p = Tab(f, 0)
+            Dim manufacturer = C(Of TextBox)(p, "tbManufacturer")
             manufacturer.Text = "Acme"
-            Assert.True(C(Of Button)(f, "btnSaveOEM").Enabled)
-            Assert.True(C(Of Button)(f, "btnClean").Enabled)
-            Assert.True(C(Of TextBox)(f, "tbModel").Enabled And C(Of TextBox)(f, "tbSupport").Enabled And C(Of GroupBox)(f, "gbLOGO").Enabled)
+            Assert.True(C(Of Button)(p, "btnSaveOEM").Enabled)
+            Assert.True(C(Of Button)(p, "btnClean").Enabled)
+            Assert.True(C(Of TextBox)(p, "tbModel").Enabled And C(Of TextBox)(p, "tbSupport").Enabled And C(Of GroupBox)(p, "gbLOGO").Enabled)
             manufacturer.Text = " "
-            Assert.False(C(Of Button)(f, "btnClean").Enabled)
-            Assert.False(C(Of TextBox)(f, "tbModel").Enabled Or C(Of TextBox)(f, "tbSupport").Enabled Or C(Of GroupBox)(f, "gbLOGO").Enabled)
+            Assert.False(C(Of Button)(p, "btnClean").Enabled)
+            Assert.False(C(Of TextBox)(p, "tbModel").Enabled Or C(Of TextBox)(p, "tbSupport").Enabled Or C(Of GroupBox)(p, "gbLOGO").Enabled)
         End Using
     End Sub
 
