@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 ' The Windows Vista and later tab: each test starts and ends without the OEMInformation key.
 Public Class VistaTests
     Implements IDisposable
