@@ -47,7 +47,8 @@ Public Class ucVista
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        ' Any failure in the steps below is swallowed, and the success message is then not shown.
+        ' A failure in the steps below is shown instead of the success message, and the steps
+        ' after it are not taken.
         Try
             mSaveTextBox(tbModel, "SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "Model", False)
             mSaveTextBox(tbManufacturer, "SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "Manufacturer", False)
@@ -67,7 +68,7 @@ Public Class ucVista
             pbLogo.ImageLocation = tbLOGO.Text
             MessageBox.Show("The settings have been saved.", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -83,6 +84,7 @@ Public Class ucVista
                 Reg = Win32.Registry.LocalMachine.OpenSubKey(Key)
             End If
             tb.Text = Reg.GetValue(KValue)
+            Reg.Close()
         End If
         ' An absent value leaves Tag empty, so saving an empty field does not create the value.
         tb.Tag = tb.Text
@@ -101,6 +103,7 @@ Public Class ucVista
             ' The value is stored trimmed as a registry string, while Tag keeps the untrimmed
             ' text.
             Reg.SetValue(KValue, tb.Text.Trim, Win32.RegistryValueKind.String)
+            Reg.Close()
             tb.Tag = tb.Text
         End If
     End Sub
@@ -122,6 +125,7 @@ Public Class ucVista
                     Exit For
                 End If
             Next
+            Reg.Close()
         Catch ex As Exception
 
         End Try
@@ -150,11 +154,13 @@ Public Class ucVista
             ms.Read(btn, 0, ms.Length)
             Dim fpath As String = filename.Substring(0, filename.LastIndexOf("\"))
             ' The bitmap goes next to the chosen file, and FileMode.Create replaces any existing
-            ' OEMLOGO.BMP there.
-            Dim fs2 As New IO.FileStream(fpath + "\OEMLOGO.BMP", IO.FileMode.Create, IO.FileAccess.Write)
-            fs2.Write(btn, 0, UBound(btn))
-            fs2.Close()
+            ' OEMLOGO.BMP there. A failure goes on to Apply, which then saves no Logo value.
+            Using fs2 As New IO.FileStream(fpath + "\OEMLOGO.BMP", IO.FileMode.Create, IO.FileAccess.Write)
+                fs2.Write(btn, 0, UBound(btn))
+                fs2.Close()
+            End Using
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub

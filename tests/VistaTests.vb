@@ -79,6 +79,20 @@ Public Class VistaTests
     End Sub
 
     <Fact>
+    Sub ApplyReportsLogoThatCannotBeRead()
+        File.WriteAllText(Folder & "/C:\img\logo.png", "not an image")
+        Using f = ShowMain()
+            Dim p = Tab(f, 1)
+            C(Of TextBox)(p, "tbModel").Text = "A1"
+            C(Of TextBox)(p, "tbLOGO").Text = Folder & "/C:\img\logo.png"
+            Dim said = Apply(p)
+            Assert.NotNull(said)
+            Assert.NotEqual("The settings have been saved.", said)
+        End Using
+        Assert.Equal({"Model"}, Values().Keys)
+    End Sub
+
+    <Fact>
     Sub ApplyWritesOnlyChangedFields()
         SetValues("Model", "A1", "Manufacturer", "Acme")
         Using f = ShowMain()
