@@ -30,6 +30,7 @@ Public Class ucXP
                 ' LF splits lines, so CR LF and LF files both load; the CR left on each piece is
                 ' removed by the Trim calls below.
                 Dim ary() = SR.ReadToEnd.Trim.Split(Chr(10))
+                SR.Close()
                 Dim i As Integer
 
                 ' i is also advanced inside the support block, so lines taken as LineN= entries
@@ -69,11 +70,11 @@ Public Class ucXP
                                                 tbSupport.Text = tbSupport.Text & Environment.NewLine & ary(i - 1).Trim.Substring(6, ary(i - 1).Trim.Length - 6)
                                             End If
                                         Case 10 To 99
-                                            If j > 9 = True And ary(i - 1).Trim.Substring(0, 7).ToString = "Line" & j.ToString & "=" Then
+                                            If j > 9 = True And ary(i - 1).Trim.Length >= 7 AndAlso ary(i - 1).Trim.Substring(0, 7).ToString = "Line" & j.ToString & "=" Then
                                                 tbSupport.Text = tbSupport.Text & Environment.NewLine & ary(i - 1).Trim.Substring(7, ary(i - 1).Trim.Length - 7)
                                             End If
                                         Case 100 To 999
-                                            If j > 99 = True And ary(i - 1).Trim.Substring(0, 8).ToString = "Line" & j.ToString & "=" Then
+                                            If j > 99 = True And ary(i - 1).Trim.Length >= 8 AndAlso ary(i - 1).Trim.Substring(0, 8).ToString = "Line" & j.ToString & "=" Then
                                                 tbSupport.Text = tbSupport.Text & Environment.NewLine & ary(i - 1).Trim.Substring(8, ary(i - 1).Trim.Length - 8)
                                             End If
                                     End Select
@@ -93,8 +94,6 @@ Public Class ucXP
 
                 Next
 
-                SR.Close()
-
             End If
 
             ' With no manufacturer, only the manufacturer box stays editable. Clean stays enabled
@@ -111,6 +110,7 @@ Public Class ucXP
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -130,25 +130,31 @@ Public Class ucXP
         ' left on a piece is removed by the Trim below. An empty box still writes "Line1=".
         Dim ary() As String = tbSupport.Text.Split(Chr(10))
 
-        ' CreateText replaces the whole file, so only the keys written below remain. There is no
-        ' Try here, so a write failure leaves this handler.
-        SW = System.IO.File.CreateText(FileName)
-        SW.WriteLine("[General]")
-        SW.WriteLine("Manufacturer=" & tbManufacturer.Text.Trim)
-        SW.WriteLine("Model=" & tbModel.Text.Trim)
-        SW.WriteLine("[Support Information]")
+        ' CreateText replaces the whole file, so only the keys written below remain. A write
+        ' failure closes the file and is shown instead of the success message.
+        Try
+            SW = System.IO.File.CreateText(FileName)
+            Using SW
+                SW.WriteLine("[General]")
+                SW.WriteLine("Manufacturer=" & tbManufacturer.Text.Trim)
+                SW.WriteLine("Model=" & tbModel.Text.Trim)
+                SW.WriteLine("[Support Information]")
 
 
-        For i = 1 To ary.Length
+                For i = 1 To ary.Length
 
-            SW.Write("Line" & i.ToString & "=" & ary(i - 1).Trim.ToString & Environment.NewLine)
+                    SW.Write("Line" & i.ToString & "=" & ary(i - 1).Trim.ToString & Environment.NewLine)
 
-        Next
+                Next
 
-        SW.Flush()
-        SW.Close()
+                SW.Flush()
+                SW.Close()
+            End Using
 
-        MessageBox.Show("The settings have been saved.", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("The settings have been saved.", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
 
 
     End Sub
@@ -175,8 +181,6 @@ Public Class ucXP
                     ' keeping the aspect ratio.
                     img = New Bitmap(CType(img, Image), New System.Drawing.Size(172, 114))
 
-                    pbLogo.Image = img
-
                     Dim NewImg As New System.IO.MemoryStream
 
                     ' Saved as BMP whatever the source format was.
@@ -189,14 +193,18 @@ Public Class ucXP
 
                     NewImg.Read(NewBitmapFile, 0, NewImg.Length)
 
-                    Dim NewFile As New System.IO.FileStream(Environment.GetFolderPath(Environment.SpecialFolder.System).ToString & "\OEMLOGO.BMP", System.IO.FileMode.Create, System.IO.FileAccess.Write)
-                    NewFile.Write(NewBitmapFile, 0, UBound(NewBitmapFile))
-                    NewFile.Close()
+                    Using NewFile As New System.IO.FileStream(Environment.GetFolderPath(Environment.SpecialFolder.System).ToString & "\OEMLOGO.BMP", System.IO.FileMode.Create, System.IO.FileAccess.Write)
+                        NewFile.Write(NewBitmapFile, 0, UBound(NewBitmapFile))
+                        NewFile.Close()
+                    End Using
 
+                    ' The new logo is shown only once it is written.
+                    pbLogo.Image = img
                     lblSize.Visible = False
                     btnRLogo.Enabled = True
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 
@@ -208,8 +216,7 @@ Public Class ucXP
         pbLogo.Image = Nothing
         lblSize.Visible = True
         btnRLogo.Enabled = False
-        ' The panel is reset first. A failed delete is swallowed and the panel still shows no
-        ' logo.
+        ' The panel is reset first. A failed delete is shown, and the file is left in place.
         Try
             If pbLogo.ImageLocation.ToString.Trim.Length = 0 Then
                 If My.Computer.FileSystem.FileExists(Environment.GetFolderPath(Environment.SpecialFolder.System).ToString & "\OEMLOGO.BMP") = True Then
@@ -217,7 +224,7 @@ Public Class ucXP
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

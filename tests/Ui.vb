@@ -26,19 +26,22 @@ Friend Module Ui
 
     Class DialogAnswer
         Public Said As String
-        Private ReadOnly Path As String
+        Private Path As String
+        Private ReadOnly ThenMessage As Boolean
         Private WithEvents Tmr As New Timer With {.Interval = 200}
 
         ' Answers the next dialog: an open-file dialog gets Path, a message box is closed and
-        ' its text kept in Said.
-        Sub New(Optional ByVal path As String = Nothing)
+        ' its text kept in Said. With thenMessage, the message box that follows the open-file
+        ' dialog is answered too.
+        Sub New(Optional ByVal path As String = Nothing, Optional ByVal thenMessage As Boolean = False)
             Me.Path = path
+            Me.ThenMessage = thenMessage
             Tmr.Start()
         End Sub
 
         Private Sub Tmr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Tmr.Tick
             For Each f As Form In Application.OpenForms
-                If TypeOf f Is frmMain Then Continue For
+                If TypeOf f Is frmMain OrElse Not f.Visible Then Continue For
                 Tmr.Stop()
                 If Path Is Nothing Then
                     Said = f.GetType.GetProperty("UIAMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
@@ -48,6 +51,7 @@ Friend Module Ui
                     name.Text = Path
                     Dim open = (From b In AllControls(f).OfType(Of Button)() Where b.Text.Replace("&", "") = "Open").First
                     open.PerformClick()
+                    If ThenMessage Then Path = Nothing : Tmr.Start()
                 End If
                 Exit Sub
             Next

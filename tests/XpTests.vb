@@ -73,6 +73,26 @@ Public Class XpTests
         End Using
     End Sub
 
+    ' A folder in the place of each file makes its write fail.
+    <Fact>
+    Sub WriteFailuresAreReported()
+        Directory.CreateDirectory("\OEMINFO.INI")
+        Directory.CreateDirectory("\OEMLOGO.BMP")
+        SavePng("logo.png", 300, 200)
+        Using f = ShowMain()
+            Dim p = Tab(f, 0)
+            C(Of TextBox)(p, "tbManufacturer").Text = "Acme"
+            Dim answer As New DialogAnswer
+            C(Of Button)(p, "btnSaveOEM").PerformClick()
+            Assert.Contains("OEMINFO.INI", answer.Said)
+            answer = New DialogAnswer(Path.GetFullPath("logo.png"), True)
+            C(Of Button)(p, "btnLogo").PerformClick()
+            Assert.Contains("OEMLOGO.BMP", answer.Said)
+            Assert.Null(C(Of PictureBox)(p, "pbLogo").Image)
+            Assert.True(C(Of Label)(p, "lblSize").Visible)
+        End Using
+    End Sub
+
     <Fact>
     Sub RemoveLogoDeletesFile()
         SavePng("\OEMLOGO.BMP", 172, 114)
