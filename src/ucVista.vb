@@ -3,7 +3,7 @@ Imports Microsoft
 Public Class ucVista
     Dim img As Bitmap
 
-    Private Sub frmOEM2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ucVista_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             mLoadTextBox(tbModel, "SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "Model", False)
             mLoadTextBox(tbManufacturer, "SOFTWARE\Microsoft\Windows\CurrentVersion\OEMInformation", "Manufacturer", False)

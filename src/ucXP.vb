@@ -1,7 +1,7 @@
 Public Class ucXP
     Dim img As Bitmap
 
-    Private Sub frmOEM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ucXP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         Try
