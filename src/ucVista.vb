@@ -120,7 +120,7 @@ Public Class ucVista
             ' Value names match without regard to case. A missing key leaves Reg as Nothing, and
             ' the resulting exception is caught, so the function returns False.
             For Each s As String In Reg.GetValueNames
-                If s.ToString.ToLower = ValueN.Trim.ToLower Then
+                If s.ToLower = ValueN.Trim.ToLower Then
                     R = True
                     Exit For
                 End If
@@ -142,7 +142,6 @@ Public Class ucVista
             ' source file is not held open when OEMLOGO.BMP is written, even when that is the same
             ' path.
             img = Image.FromStream(New IO.MemoryStream(btBytes))
-            Dim imgfm As Imaging.ImageFormat = img.RawFormat
             ' The logo is always scaled to exactly 120 × 120 without keeping the aspect ratio; a
             ' 240 × 120 image is squeezed to half its width.
             img = New Bitmap(img, New Size(120, 120))
@@ -150,7 +149,7 @@ Public Class ucVista
             Dim ms As New IO.MemoryStream
             img.Save(ms, Imaging.ImageFormat.Bmp)
             ms.Position = 0
-            Dim btn(ms.Length - 0) As Byte
+            Dim btn(ms.Length) As Byte
             ms.Read(btn, 0, ms.Length)
             Dim fpath As String = filename.Substring(0, filename.LastIndexOf("\"))
             ' The bitmap goes next to the chosen file, and FileMode.Create replaces any existing

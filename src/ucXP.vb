@@ -5,7 +5,7 @@ Public Class ucXP
 
 
         Try
-            Dim FileName As String = Environment.GetFolderPath(Environment.SpecialFolder.System).ToString & "\OEMLOGO.BMP"
+            Dim FileName As String = Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMLOGO.BMP"
 
             ' Setting the loaded values below raises TextChanged, which enables Save again
             ' whenever a box gets new text.
@@ -20,7 +20,7 @@ Public Class ucXP
             End If
 
 
-            FileName = Environment.GetFolderPath(Environment.SpecialFolder.System).ToString & "\OEMINFO.INI"
+            FileName = Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMINFO.INI"
 
             If System.IO.File.Exists(FileName) Then
 
@@ -38,15 +38,15 @@ Public Class ucXP
                 For i = 1 To ary.Length
 
 
-                    If ary(i - 1).Trim.Length > 13 AndAlso ary(i - 1).Trim.Substring(0, 13).ToString = "Manufacturer=" Then
+                    If ary(i - 1).Trim.Length > 13 AndAlso ary(i - 1).Trim.Substring(0, 13) = "Manufacturer=" Then
                         tbManufacturer.Text = ary(i - 1).Trim.Substring(13, ary(i - 1).Trim.Length - 13)
                     End If
 
-                    If ary(i - 1).Trim.Length > 6 AndAlso ary(i - 1).Trim.Substring(0, 6).ToString = "Model=" Then
+                    If ary(i - 1).Trim.Length > 6 AndAlso ary(i - 1).Trim.Substring(0, 6) = "Model=" Then
                         tbModel.Text = ary(i - 1).Trim.Substring(6, ary(i - 1).Trim.Length - 6)
                     End If
 
-                    If ary(i - 1).Trim.Length >= 6 AndAlso ary(i - 1).Trim.Substring(0, 6).ToString = "Line1=" Then
+                    If ary(i - 1).Trim.Length >= 6 AndAlso ary(i - 1).Trim.Substring(0, 6) = "Line1=" Then
                         tbSupport.Text = ary(i - 1).Trim.Substring(6, ary(i - 1).Trim.Length - 6)
 
                         Dim j As Integer
@@ -66,15 +66,15 @@ Public Class ucXP
                                     ' characters, "Line12=" is 7, "Line123=" is 8.
                                     Select Case j
                                         Case 2 To 9
-                                            If ary(i - 1).Trim.Substring(0, 6).ToString = "Line" & j.ToString & "=" Then
+                                            If ary(i - 1).Trim.Substring(0, 6) = "Line" & j.ToString & "=" Then
                                                 tbSupport.Text = tbSupport.Text & Environment.NewLine & ary(i - 1).Trim.Substring(6, ary(i - 1).Trim.Length - 6)
                                             End If
                                         Case 10 To 99
-                                            If j > 9 = True And ary(i - 1).Trim.Length >= 7 AndAlso ary(i - 1).Trim.Substring(0, 7).ToString = "Line" & j.ToString & "=" Then
+                                            If ary(i - 1).Trim.Length >= 7 AndAlso ary(i - 1).Trim.Substring(0, 7) = "Line" & j.ToString & "=" Then
                                                 tbSupport.Text = tbSupport.Text & Environment.NewLine & ary(i - 1).Trim.Substring(7, ary(i - 1).Trim.Length - 7)
                                             End If
                                         Case 100 To 999
-                                            If j > 99 = True And ary(i - 1).Trim.Length >= 8 AndAlso ary(i - 1).Trim.Substring(0, 8).ToString = "Line" & j.ToString & "=" Then
+                                            If ary(i - 1).Trim.Length >= 8 AndAlso ary(i - 1).Trim.Substring(0, 8) = "Line" & j.ToString & "=" Then
                                                 tbSupport.Text = tbSupport.Text & Environment.NewLine & ary(i - 1).Trim.Substring(8, ary(i - 1).Trim.Length - 8)
                                             End If
                                     End Select
@@ -119,7 +119,7 @@ Public Class ucXP
     Private Sub btnSaveOEM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveOEM.Click
 
 
-        Dim FileName As String = Environment.GetFolderPath(Environment.SpecialFolder.System).ToString & "\OEMINFO.INI"
+        Dim FileName As String = Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMINFO.INI"
 
         Dim SW As System.IO.StreamWriter
         Dim i As Integer
@@ -143,7 +143,7 @@ Public Class ucXP
 
                 For i = 1 To ary.Length
 
-                    SW.Write("Line" & i.ToString & "=" & ary(i - 1).Trim.ToString & Environment.NewLine)
+                    SW.Write("Line" & i.ToString & "=" & ary(i - 1).Trim & Environment.NewLine)
 
                 Next
 
@@ -165,7 +165,7 @@ Public Class ucXP
             Try
                 ' Choosing the current logo file does nothing, so it is never read and overwritten
                 ' in one step. The comparison ignores case.
-                If Not ofdLogo.FileName.ToString.ToUpper = Environment.GetFolderPath(Environment.SpecialFolder.System).ToString.ToUpper & "\OEMLOGO.BMP" Then
+                If Not ofdLogo.FileName.ToUpper = Environment.GetFolderPath(Environment.SpecialFolder.System).ToUpper & "\OEMLOGO.BMP" Then
                     ' The file is copied into memory and closed before decoding.
                     Dim NewFileStream As New System.IO.FileStream(ofdLogo.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                     Dim NewBitmap(NewFileStream.Length) As Byte
@@ -175,11 +175,9 @@ Public Class ucXP
 
                     img = Bitmap.FromStream(New System.IO.MemoryStream(NewBitmap))
 
-                    Dim imgform As System.Drawing.Imaging.ImageFormat = img.RawFormat
-                    imgform = Nothing
                     ' The logo is always scaled to 172 by 114, the size shown in lblSize, without
                     ' keeping the aspect ratio.
-                    img = New Bitmap(CType(img, Image), New System.Drawing.Size(172, 114))
+                    img = New Bitmap(img, New System.Drawing.Size(172, 114))
 
                     Dim NewImg As New System.IO.MemoryStream
 
@@ -189,11 +187,11 @@ Public Class ucXP
                     ' A VB array bound is the last index, so this holds Length + 1 bytes. Writing
                     ' UBound bytes below stores exactly Length, e.g. 1000 stream bytes give 1001
                     ' slots and 1000 bytes written.
-                    Dim NewBitmapFile(NewImg.Length - 0) As Byte
+                    Dim NewBitmapFile(NewImg.Length) As Byte
 
                     NewImg.Read(NewBitmapFile, 0, NewImg.Length)
 
-                    Using NewFile As New System.IO.FileStream(Environment.GetFolderPath(Environment.SpecialFolder.System).ToString & "\OEMLOGO.BMP", System.IO.FileMode.Create, System.IO.FileAccess.Write)
+                    Using NewFile As New System.IO.FileStream(Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMLOGO.BMP", System.IO.FileMode.Create, System.IO.FileAccess.Write)
                         NewFile.Write(NewBitmapFile, 0, UBound(NewBitmapFile))
                         NewFile.Close()
                     End Using
@@ -218,9 +216,9 @@ Public Class ucXP
         btnRLogo.Enabled = False
         ' The panel is reset first. A failed delete is shown, and the file is left in place.
         Try
-            If pbLogo.ImageLocation.ToString.Trim.Length = 0 Then
-                If My.Computer.FileSystem.FileExists(Environment.GetFolderPath(Environment.SpecialFolder.System).ToString & "\OEMLOGO.BMP") = True Then
-                    My.Computer.FileSystem.DeleteFile(Environment.GetFolderPath(Environment.SpecialFolder.System).ToString & "\OEMLOGO.BMP")
+            If pbLogo.ImageLocation.Trim.Length = 0 Then
+                If My.Computer.FileSystem.FileExists(Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMLOGO.BMP") = True Then
+                    My.Computer.FileSystem.DeleteFile(Environment.GetFolderPath(Environment.SpecialFolder.System) & "\OEMLOGO.BMP")
                 End If
             End If
         Catch ex As Exception
