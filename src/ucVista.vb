@@ -72,55 +72,55 @@ Public Class ucVista
         End Try
     End Sub
 
-    Public Sub mLoadTextBox(ByVal tb As Windows.Forms.TextBox, ByVal Key As String, ByVal KValue As String, ByVal CurLoc As Boolean)
+    Public Sub mLoadTextBox(ByVal tb As Windows.Forms.TextBox, ByVal Key As String, ByVal ValueName As String, ByVal CurrentUser As Boolean)
         Dim Reg As Microsoft.Win32.RegistryKey
         tb.Text = String.Empty
-        If mRegKeyExist(Key, KValue, CurLoc) Then
-            ' CurLoc True reads from HKEY_CURRENT_USER and False from HKEY_LOCAL_MACHINE; every
-            ' call here passes False.
-            If CurLoc Then
+        If mRegKeyExist(Key, ValueName, CurrentUser) Then
+            ' CurrentUser True reads from HKEY_CURRENT_USER and False from HKEY_LOCAL_MACHINE;
+            ' every call here passes False.
+            If CurrentUser Then
                 Reg = Win32.Registry.CurrentUser.OpenSubKey(Key)
             Else
                 Reg = Win32.Registry.LocalMachine.OpenSubKey(Key)
             End If
-            tb.Text = Reg.GetValue(KValue)
+            tb.Text = Reg.GetValue(ValueName)
             Reg.Close()
         End If
         ' An absent value leaves Tag empty, so saving an empty field does not create the value.
         tb.Tag = tb.Text
     End Sub
 
-    Public Sub mSaveTextBox(ByVal tb As Windows.Forms.TextBox, ByVal Key As String, ByVal KValue As String, ByVal CurLoc As Boolean)
+    Public Sub mSaveTextBox(ByVal tb As Windows.Forms.TextBox, ByVal Key As String, ByVal ValueName As String, ByVal CurrentUser As Boolean)
         Dim Reg As Microsoft.Win32.RegistryKey
         ' Tag holds the text last loaded or saved, so only fields that changed since then are
         ' written to the registry.
         If tb.Text <> tb.Tag Then
-            If CurLoc Then
+            If CurrentUser Then
                 Reg = Win32.Registry.CurrentUser.CreateSubKey(Key)
             Else
                 Reg = Win32.Registry.LocalMachine.CreateSubKey(Key)
             End If
             ' The value is stored trimmed as a registry string, while Tag keeps the untrimmed
             ' text.
-            Reg.SetValue(KValue, tb.Text.Trim, Win32.RegistryValueKind.String)
+            Reg.SetValue(ValueName, tb.Text.Trim, Win32.RegistryValueKind.String)
             Reg.Close()
             tb.Tag = tb.Text
         End If
     End Sub
 
-    Public Function mRegKeyExist(ByVal K As String, ByVal ValueN As String, ByVal CurrentUser As Boolean) As Boolean
+    Public Function mRegKeyExist(ByVal Key As String, ByVal ValueName As String, ByVal CurrentUser As Boolean) As Boolean
         Dim R As Boolean = False
         Dim Reg As Microsoft.Win32.RegistryKey
         If CurrentUser = True Then
-            Reg = Win32.Registry.CurrentUser.OpenSubKey(K.Trim)
+            Reg = Win32.Registry.CurrentUser.OpenSubKey(Key.Trim)
         Else
-            Reg = Win32.Registry.LocalMachine.OpenSubKey(K.Trim)
+            Reg = Win32.Registry.LocalMachine.OpenSubKey(Key.Trim)
         End If
         Try
             ' Value names match without regard to case. A missing key leaves Reg as Nothing, and
             ' the resulting exception is caught, so the function returns False.
             For Each s As String In Reg.GetValueNames
-                If s.ToLower = ValueN.Trim.ToLower Then
+                If s.ToLower = ValueName.Trim.ToLower Then
                     R = True
                     Exit For
                 End If
@@ -149,13 +149,13 @@ Public Class ucVista
             Dim ms As New IO.MemoryStream
             img.Save(ms, Imaging.ImageFormat.Bmp)
             ms.Position = 0
-            Dim btn(ms.Length) As Byte
-            ms.Read(btn, 0, ms.Length)
+            Dim btBitmap(ms.Length) As Byte
+            ms.Read(btBitmap, 0, ms.Length)
             Dim fpath As String = filename.Substring(0, filename.LastIndexOf("\"))
             ' The bitmap goes next to the chosen file, and FileMode.Create replaces any existing
             ' OEMLOGO.BMP there. A failure goes on to Apply, which then saves no Logo value.
             Using fs2 As New IO.FileStream(fpath + "\OEMLOGO.BMP", IO.FileMode.Create, IO.FileAccess.Write)
-                fs2.Write(btn, 0, UBound(btn))
+                fs2.Write(btBitmap, 0, UBound(btBitmap))
                 fs2.Close()
             End Using
         Catch ex As Exception
