@@ -29,7 +29,7 @@ Public Class ucXP
 
                 ' LF splits lines, so CR LF and LF files both load; the CR left on each piece is
                 ' removed by the Trim calls below.
-                Dim ary() = SR.ReadToEnd.Trim.Split(Chr(10))
+                Dim ary() = SR.ReadToEnd.Trim.Split(ControlChars.Lf)
                 SR.Close()
                 Dim i As Integer
 
@@ -128,7 +128,7 @@ Public Class ucXP
 
         ' LF splits lines, so a box that ends lines with CR LF or with LF alone both work; the CR
         ' left on a piece is removed by the Trim below. An empty box still writes "Line1=".
-        Dim ary() As String = tbSupport.Text.Split(Chr(10))
+        Dim ary() As String = tbSupport.Text.Split(ControlChars.Lf)
 
         ' CreateText replaces the whole file, so only the keys written below remain. A write
         ' failure closes the file and is shown instead of the success message.
